@@ -198,6 +198,7 @@ Public Class Converter
 
     Public Sub EvaluateSourceChanges()
         CalculateConversion(False)
+        ConfigurationDetails.ActiveConfiguration.Value = GetSourceValue()
         ' Saves only once ConfigurationLoaded is set.
         If ConfigurationDetails.ConfigurationLoaded Then ConfigurationDetails.SaveConfiguration()
 
@@ -354,7 +355,8 @@ Public Class Converter
         ConversionDataEtc.Read()
         CustomConversions.InitializeCustomConversions()
         ConfigurationDetails.LoadConfiguration()
-
+        ' Mono's TextBox shows its own edit menu unless ContextMenu is set, even to Nothing.
+        ValueRight.ContextMenu = Nothing
 
         'Configuration options
         If ConfigurationDetails.ActiveConfiguration.ShowTips Then
@@ -483,12 +485,14 @@ Public Class Converter
         SelectedUnitLeft = Nothing
         SelectedCategoryLeft = Nothing
         CalculateConversion()
+        ConfigurationDetails.ActiveConfiguration.SourceUnit = Nothing
         ConfigurationDetails.SaveConfiguration()
     End Sub
 
     Private Sub DestinationUnitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DestinationUnitToolStripMenuItem1.Click
         SelectedUnitRight = Nothing
         CalculateConversion()
+        ConfigurationDetails.ActiveConfiguration.DestinationUnit = Nothing
         ConfigurationDetails.SaveConfiguration()
     End Sub
 
@@ -497,6 +501,7 @@ Public Class Converter
         ' is.
         SetSourceValue(1, True)
         CalculateConversion()
+        ConfigurationDetails.ActiveConfiguration.Value = GetSourceValue()
         ConfigurationDetails.SaveConfiguration()
     End Sub
 
@@ -630,6 +635,7 @@ Public Class Converter
     Private Sub ResetToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetToolStripMenuItem1.Click
         SelectedUnitRight = Nothing
         CalculateConversion()
+        ConfigurationDetails.ActiveConfiguration.DestinationUnit = Nothing
         ConfigurationDetails.SaveConfiguration()
     End Sub
 

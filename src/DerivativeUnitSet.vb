@@ -12,7 +12,7 @@ Public Class DerivativeUnitSet
     Private Sub Accept_Click(sender As Object, e As EventArgs) Handles Accept.Click
 
         Cancel = False
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
 
     End Sub
 
@@ -117,7 +117,7 @@ Public Class DerivativeUnitSet
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
 
         Cancel = True
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
 
     End Sub
 

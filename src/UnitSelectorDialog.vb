@@ -166,7 +166,7 @@ Public Class UnitSelectorDialog
                 End If
                 ' Enter leaves the dialog open when no unit name matched.
                 If SelectedUnit IsNot Nothing Then ' If a selection has been made
-                    Me.Hide() ' Hide the selector form
+                    Me.DialogResult = DialogResult.OK ' Hide the selector form
                     Converter.Show() ' Show the main form
                 End If
             End If
@@ -188,7 +188,7 @@ Public Class UnitSelectorDialog
             If e.KeyCode = Keys.Escape Then
                 ' Nothing tells the caller that the dialog was cancelled.
                 Me.SelectedUnit = Nothing ' Reset the selected unit to nothing
-                Me.Hide() ' Hide the selector form
+                Me.DialogResult = DialogResult.Cancel ' Hide the selector form
                 Converter.Show() ' Show the main form
                 e.Handled = True
             End If
@@ -206,12 +206,12 @@ Public Class UnitSelectorDialog
 
 
     Private Sub SelectUnit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectUnit.Click
-        ' Unlike the Enter and double-click paths, this handler never sets SelectedCategory.
         If LimitCategory Is Nothing Then
             For Each Category As UnitCategory In ConversionDataEtc.ConversionData.Categories ' Find the unit corresponding to the selected unit
                 For Each Unit In Category.Units
                     If Unit.Name = Me.UnitGrid.SelectedRows(0).Cells(2).Value.ToString Then
                         Me.SelectedUnit = Unit
+                        Me.SelectedCategory = Category
                     End If
                 Next
             Next
@@ -222,7 +222,7 @@ Public Class UnitSelectorDialog
                 End If
             Next
         End If
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
         Converter.Show()
     End Sub
 
@@ -246,7 +246,7 @@ Public Class UnitSelectorDialog
                 End If
             Next
         End If
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
         Converter.Show()
     End Sub
 
@@ -276,7 +276,7 @@ Public Class UnitSelectorDialog
                 End If
             Next
         End If
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub UnitGrid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles UnitGrid.KeyDown
@@ -297,14 +297,14 @@ Public Class UnitSelectorDialog
                     End If
                 Next
             End If
-            Me.Hide()
+            Me.DialogResult = DialogResult.OK
             Converter.Show()
         End If
     End Sub
 
     Private Sub Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel.Click
         Me.SelectedUnit = Nothing
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
         Converter.Show()
     End Sub
 End Class
