@@ -48,6 +48,12 @@ Public MustInherit Class FormTest
         Return Dialog.UnitGrid.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells(2).Value.ToString).ToArray()
     End Function
 
+    ''' <summary>Closes the program's windows and starts it again on the same folder.</summary>
+    Protected Function RestartConverter() As Converter
+        Dispose()
+        Return StartConverter()
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         Forms.Converter = Nothing
         Forms.UnitSelectorDialog = Nothing
