@@ -1,6 +1,13 @@
 Public Class ConverterTests
     Inherits FormTest
 
+    Private Function StartKilometreToCentimetre() As Converter
+        Dim Main As Converter = StartConverter()
+        Pick(Main.UnitLeft, "kilo")
+        Pick(Main.UnitRight, "centi")
+        Return Main
+    End Function
+
     <Fact>
     Public Sub StartShowsNoSourceUnitAndWritesConfig()
         Dim Main As Converter = StartConverter()
@@ -32,9 +39,7 @@ Public Class ConverterTests
 
     <Fact>
     Public Sub SourceSelectorHighlightsConvertibleUnitsAndAnUnconvertibleSourceClearsTheDestination()
-        Dim Main As Converter = StartConverter()
-        Pick(Main.UnitLeft, "kilo")
-        Pick(Main.UnitRight, "centi")
+        Dim Main As Converter = StartKilometreToCentimetre()
         Dim Highlighted As String() = Nothing
         WhenSelectorShows(Sub(Dialog)
                               Highlighted = Dialog.UnitGrid.Rows.Cast(Of DataGridViewRow).Where(Function(R) R.DefaultCellStyle.BackColor = Color.LightBlue).Select(Function(R) R.Cells(2).Value.ToString).ToArray()
@@ -67,9 +72,7 @@ Public Class ConverterTests
 
     <Fact>
     Public Sub TypedNumberConvertsAndOtherTextTurnsTheBoxRed()
-        Dim Main As Converter = StartConverter()
-        Pick(Main.UnitLeft, "kilo")
-        Pick(Main.UnitRight, "centi")
+        Dim Main As Converter = StartKilometreToCentimetre()
 
         Main.ValueLeft.Text = "2"
         Assert.Equal("200,000", Main.ValueRight.Text)
@@ -80,9 +83,7 @@ Public Class ConverterTests
 
     <Fact>
     Public Sub SwapExchangesUnitsAndValues()
-        Dim Main As Converter = StartConverter()
-        Pick(Main.UnitLeft, "kilo")
-        Pick(Main.UnitRight, "centi")
+        Dim Main As Converter = StartKilometreToCentimetre()
         Main.ValueLeft.Text = "2"
 
         Main.SwitchUnits.PerformClick()
@@ -94,9 +95,7 @@ Public Class ConverterTests
 
     <Fact>
     Public Sub ResetClearsValueAndUnits()
-        Dim Main As Converter = StartConverter()
-        Pick(Main.UnitLeft, "kilo")
-        Pick(Main.UnitRight, "centi")
+        Dim Main As Converter = StartKilometreToCentimetre()
         Main.ValueLeft.Text = "2"
 
         Main.InputValueToolStripMenuItem.PerformClick()
@@ -135,9 +134,7 @@ Public Class ConverterTests
 
     <Fact>
     Public Sub PreferencesAreRestoredAtTheNextStart()
-        Dim Main As Converter = StartConverter()
-        Pick(Main.UnitLeft, "kilo")
-        Pick(Main.UnitRight, "centi")
+        Dim Main As Converter = StartKilometreToCentimetre()
         Main.SourceUnitToolStripMenuItem.PerformClick()
         Main.DestinationUnitToolStripMenuItem.PerformClick()
         Main.SaveInputValueToolStripMenuItem.PerformClick()
