@@ -396,6 +396,7 @@ Public Class Converter
 
         ' Force is needed because the form is not visible yet during Load.
         CalculateConversion(True)
+        If My.Application.CommandLineArgs.Contains("/editor") Then Editor.Show()
 
     End Sub
 

@@ -123,6 +123,7 @@ Public Class Editor
             For Each unit As Unit In SelectedCategory.Units
                 If unit.Name = UnitList.SelectedItem.ToString Then
                     SelectedUnit = unit
+                    TempLinkedUnit = SelectedUnit.Definition.RelativeUnit
                     UnitName.Text = SelectedUnit.Name
                     UnitSymbol.Text = SelectedUnit.Symbol
 
@@ -206,8 +207,8 @@ Public Class Editor
         SelectedUnit.Name = UnitName.Text
         SelectedUnit.Symbol = UnitSymbol.Text
         SelectedUnit.Definition.ConversionFactor = ConversionFactor.Text
-        ' The link is overwritten with TempLinkedUnit, so after a reset with no new Link
-        ' Conversion the unit loses its base unit.
+        ' The link is set from TempLinkedUnit: the unit's own link, unless Link Conversion chose
+        ' another since it was selected.
         SelectedUnit.Definition.RelativeUnit = TempLinkedUnit
         Call Save()
         Call SyncUnitList()

@@ -22,17 +22,21 @@ Public MustInherit Class FormTest
     End Function
 
     ''' <summary>
-    ''' Acts on the Unit Selector once its modal run has begun, as a user would; the button click
-    ''' that opens it returns afterwards.
+    ''' Acts on a dialog once its modal run has begun, as a user would; the click that opens it
+    ''' returns afterwards.
     ''' </summary>
-    Protected Sub WhenSelectorShows(ByVal Act As Action(Of UnitSelectorDialog))
+    Protected Sub WhenShown(ByVal Dialog As Form, ByVal Act As Action)
         Dim Waiter As New Timer With {.Interval = 20}
         AddHandler Waiter.Tick, Sub()
-                                    If Not Forms.UnitSelectorDialog.Visible Then Exit Sub
+                                    If Not Dialog.Visible Then Exit Sub
                                     Waiter.Stop()
-                                    Act(Forms.UnitSelectorDialog)
+                                    Act()
                                 End Sub
         Waiter.Start()
+    End Sub
+
+    Protected Sub WhenSelectorShows(ByVal Act As Action(Of UnitSelectorDialog))
+        WhenShown(Forms.UnitSelectorDialog, Sub() Act(Forms.UnitSelectorDialog))
     End Sub
 
     ''' <summary>Picks the unit that a search finds first, with the Select button.</summary>
