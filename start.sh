@@ -3,7 +3,7 @@
 # the shipped unit data in <ApplicationData>/ZenUnit when it is missing. Arguments go on to the
 # program (/editor also opens the Editor).
 cd "$(dirname "$0")"
-[ -f build/ZenUnitConverter.exe ] || dotnet build src -o build -nologo -v q || exit 1
+dotnet build src -o build -nologo -v q -clp:ErrorsOnly || exit 1
 data="${XDG_CONFIG_HOME:-$HOME/.config}/ZenUnit"
 mkdir -p "$data"
 [ -f "$data/conversion_data.dat" ] || cp src/conversion_data.dat "$data/"
