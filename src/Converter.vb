@@ -358,6 +358,7 @@ Public Class Converter
         ' Mono's TextBox shows its own edit menu unless ContextMenu is set, even to Nothing.
         ValueRight.ContextMenu = Nothing
 
+
         'Configuration options
         If ConfigurationDetails.ActiveConfiguration.ShowTips Then
             ShowTipsToolStripMenuItem.Checked = True

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Dialog listing prefixed variants of one unit. It hides rather than closes, so the caller can
-''' still read DerivedUnits and Cancel afterwards.
+''' Dialog listing prefixed variants of one unit. DialogResult ends it without disposing it, so the
+''' caller can still read DerivedUnits and Cancel afterwards.
 ''' </summary>
 Public Class DerivativeUnitSet
 

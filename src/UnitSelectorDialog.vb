@@ -1,5 +1,6 @@
 ''' <summary>
-''' The dialog is hidden, not closed, once a choice is made, so the caller reads SelectedUnit and
+''' Setting DialogResult ends the modal run and hides the dialog without disposing it (under Mono,
+''' Hide alone would leave the caller's window disabled), so the caller reads SelectedUnit and
 ''' SelectedCategory afterwards and calls Reset before reuse. SelectedUnit left as Nothing means the
 ''' user cancelled.
 ''' </summary>
