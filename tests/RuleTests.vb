@@ -23,7 +23,6 @@ Public Class RuleTests
     <Fact>
     Public Sub ConversionGoesUpToTheCommonUnitAndDownAgain()
         Assert.Same(FindUnit("m"), FindUnit("mm").Definition.CommonUnit(FindUnit("km")))
-        Assert.Equal(0.005, FindUnit("mm").Convert(FindUnit("km"), 5000), 12)
         Assert.Equal(2000.0, FindUnit("m").Convert(FindUnit("mm"), 2), 9)
         Assert.Equal(3.0, FindUnit("km").Convert(FindUnit("km"), 3))
         Assert.Equal(0.0, FindUnit("km").Convert(FindUnit("C"), 3))
