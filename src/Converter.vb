@@ -53,6 +53,8 @@ Public Class Converter
                 ValueRight.Visible = True
                 RightHelp.Visible = False
                 SwitchUnits.Enabled = True
+                LeftHelp.Visible = False
+                ValueLeft.Visible = True
             End If
 
 
@@ -644,7 +646,7 @@ Public Class Converter
     Private Sub RoundedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RoundedToolStripMenuItem.Click
         ' Copies one decimal unless it matches the whole-number rounding: 2.35 copies "2.4", 2.04
         ' copies "2".
-        If Not Val(ActualValueRight.ToString("N1")) = Val(ActualValueRight.ToString("N0")) Then
+        If Not Double.Parse(ActualValueRight.ToString("N1")) = Double.Parse(ActualValueRight.ToString("N0")) Then
             Clipboard.SetText(ActualValueRight.ToString("N1"))
         Else
             Clipboard.SetText(ActualValueRight.ToString("N0"))
@@ -658,7 +660,7 @@ Public Class Converter
         Try
             ' Parsing the Double's text as Decimal writes an exponent form such as "1E-07" as
             ' "0.0000001". Text the parse rejects is copied as the Double prints it.
-            GoodValue = Decimal.Parse(ActualValueRight, Globalization.NumberStyles.AllowExponent)
+            GoodValue = Decimal.Parse(ActualValueRight, Globalization.NumberStyles.Float)
         Catch
             GoodValue = ActualValueRight
         End Try
@@ -672,7 +674,7 @@ Public Class Converter
 
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         ' Same rule as the rounded copy, followed by the destination unit name.
-        If Not Val(ActualValueRight.ToString("N1")) = Val(ActualValueRight.ToString("N0")) Then
+        If Not Double.Parse(ActualValueRight.ToString("N1")) = Double.Parse(ActualValueRight.ToString("N0")) Then
             Clipboard.SetText(ActualValueRight.ToString("N1") & " " & SelectedUnitRight.Name)
         Else
             Clipboard.SetText(ActualValueRight.ToString("N0") & " " & SelectedUnitRight.Name)
@@ -682,7 +684,7 @@ Public Class Converter
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
         Dim GoodValue As String
         Try
-            GoodValue = Decimal.Parse(ActualValueRight, Globalization.NumberStyles.AllowExponent)
+            GoodValue = Decimal.Parse(ActualValueRight, Globalization.NumberStyles.Float)
         Catch
             GoodValue = ActualValueRight
         End Try

@@ -142,8 +142,8 @@ Public Class UnitSelectorDialog
     End Sub
 
     Private Sub SearchBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SearchBox.KeyDown
-        ' This guards the SelectedRows(0) reads below. With an empty list, every key falls through
-        ' to the text box.
+        ' This guards the SelectedRows(0) reads below. With an empty list, every key but Escape
+        ' falls through to the text box.
         If (Me.UnitGrid.Rows.Count > 0) Then ' If there are any items in the list
             If e.KeyCode = Keys.Enter Then
                 If LimitCategory Is Nothing Then
@@ -186,13 +186,13 @@ Public Class UnitSelectorDialog
                 End If
                 e.Handled = True
             End If
-            If e.KeyCode = Keys.Escape Then
-                ' Nothing tells the caller that the dialog was cancelled.
-                Me.SelectedUnit = Nothing ' Reset the selected unit to nothing
-                Me.DialogResult = DialogResult.Cancel ' Hide the selector form
-                Converter.Show() ' Show the main form
-                e.Handled = True
-            End If
+        End If
+        If e.KeyCode = Keys.Escape Then
+            ' Nothing tells the caller that the dialog was cancelled.
+            Me.SelectedUnit = Nothing ' Reset the selected unit to nothing
+            Me.DialogResult = DialogResult.Cancel ' Hide the selector form
+            Converter.Show() ' Show the main form
+            e.Handled = True
         End If
     End Sub
 
@@ -207,6 +207,8 @@ Public Class UnitSelectorDialog
 
 
     Private Sub SelectUnit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectUnit.Click
+        ' With no row selected, as when a search matched nothing, the dialog stays open.
+        If Me.UnitGrid.SelectedRows.Count = 0 Then Exit Sub
         If LimitCategory Is Nothing Then
             For Each Category As UnitCategory In ConversionDataEtc.ConversionData.Categories ' Find the unit corresponding to the selected unit
                 For Each Unit In Category.Units
@@ -281,7 +283,7 @@ Public Class UnitSelectorDialog
     End Sub
 
     Private Sub UnitGrid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles UnitGrid.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter And Me.UnitGrid.SelectedRows.Count > 0 Then
             If LimitCategory Is Nothing Then
                 For Each Category As UnitCategory In ConversionDataEtc.ConversionData.Categories ' Find the unit corresponding to the selected unit
                     For Each Unit In Category.Units

@@ -31,8 +31,15 @@ Public Class ConverterTests
         Assert.Equal({"kilometre"}, Listed)
         Assert.Equal("kilometre", Main.UnitLeft.Text)
         Assert.True(Main.Enabled) ' the window can be used again once the selector is gone
-        WhenSelectorShows(Sub(Dialog) Dialog.Cancel.PerformClick())
+        Dim CancelReached As Boolean
+        WhenSelectorShows(Sub(Dialog)
+                              Dialog.SearchBox.Text = "zzz"
+                              Dialog.SelectUnit.PerformClick() ' nothing is listed, so nothing is chosen
+                              Dialog.Cancel.PerformClick()
+                              CancelReached = True
+                          End Sub)
         Main.UnitLeft.PerformClick()
+        Assert.True(CancelReached)
         Assert.Equal("kilometre", Main.UnitLeft.Text)
         Assert.Same(FindUnit("km"), Main.SelectedUnitLeft)
     End Sub
@@ -105,12 +112,15 @@ Public Class ConverterTests
         Assert.Null(Main.SelectedUnitRight)
         Assert.True(Main.RightHelp.Visible)
         Pick(Main.UnitRight, "centi")
-        Main.DestinationUnitToolStripMenuItem1.PerformClick()
-        Assert.Null(Main.SelectedUnitRight)
         Main.SourceUnitToolStripMenuItem1.PerformClick()
         Assert.Null(Main.SelectedUnitLeft)
         Assert.True(Main.LeftHelp.Visible)
         Assert.Equal("Click to Select Unit", Main.UnitLeft.Text)
+        Pick(Main.UnitLeft, "milli") ' a new source beside the kept destination
+        Assert.True(Main.ValueLeft.Visible)
+        Assert.False(Main.LeftHelp.Visible)
+        Main.DestinationUnitToolStripMenuItem1.PerformClick()
+        Assert.Null(Main.SelectedUnitRight)
     End Sub
 
     <Fact>
