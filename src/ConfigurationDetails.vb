@@ -11,10 +11,10 @@ Public Module ConfigurationDetails
         ' A missing file is first written from the current ActiveConfiguration, then read back;
         ' the ZenUnit folder must already exist.
         If File.Exists(LoadingLocation) = False Then SaveConfiguration()
-        Dim LoadingFileStream As New FileStream(LoadingLocation, FileMode.Open)
-        Dim LoadingFormatter As New BinaryFormatter()
-        ActiveConfiguration = DirectCast(LoadingFormatter.Deserialize(LoadingFileStream), Configuration)
-        LoadingFileStream.Close()
+        Using LoadingFileStream As New FileStream(LoadingLocation, FileMode.Open)
+            Dim LoadingFormatter As New BinaryFormatter()
+            ActiveConfiguration = DirectCast(LoadingFormatter.Deserialize(LoadingFileStream), Configuration)
+        End Using
         Return True
     End Function
     Public Function SaveConfiguration() As Boolean

@@ -15,10 +15,10 @@ Module ConversionDataEtc
     ''' </summary>
     Public Sub Read()
         Dim LoadingLocation As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "/ZenUnit/conversion_data.dat"
-        Dim LoadingFileStream As New FileStream(LoadingLocation, FileMode.Open)
-        Dim LoadingFormatter As New BinaryFormatter()
-        ConversionData = DirectCast(LoadingFormatter.Deserialize(LoadingFileStream), ConversionDataStore)
-        LoadingFileStream.Close()
+        Using LoadingFileStream As New FileStream(LoadingLocation, FileMode.Open)
+            Dim LoadingFormatter As New BinaryFormatter()
+            ConversionData = DirectCast(LoadingFormatter.Deserialize(LoadingFileStream), ConversionDataStore)
+        End Using
     End Sub
 End Module
 <Serializable()> Public Class ConversionDataStore
@@ -99,11 +99,11 @@ End Class
         End If
     End Sub
     ''' <summary>
-    ''' A custom conversion found for (own symbol, RelativeUnit symbol) replaces the factor.
+    ''' A custom conversion to the RelativeUnit symbol from the own symbol replaces the factor.
     ''' RelativeUnit must not be Nothing.
     ''' </summary>
     Private Function ProcessConversionTo(ByVal StartingValue As Double, ByRef Definition As UnitDefinition) As Double
-        Dim MatchingConversion As CustomConversions.CustomConversion = CustomConversions.MatchingConversion(Definition.ParentUnit.Symbol, Definition.RelativeUnit.Symbol)
+        Dim MatchingConversion As CustomConversions.CustomConversion = CustomConversions.MatchingConversion(Definition.RelativeUnit.Symbol, Definition.ParentUnit.Symbol)
         If MatchingConversion Is Nothing Then
             Return StartingValue * Definition.ConversionFactor
         Else
@@ -115,7 +115,7 @@ End Class
     ''' error.
     ''' </summary>
     Private Function ProcessConversionFrom(ByVal StartingValue As Double, ByRef Definition As UnitDefinition) As Double
-        Dim MatchingConversion As CustomConversions.CustomConversion = CustomConversions.MatchingConversion(Definition.RelativeUnit.Symbol, Definition.ParentUnit.Symbol)
+        Dim MatchingConversion As CustomConversions.CustomConversion = CustomConversions.MatchingConversion(Definition.ParentUnit.Symbol, Definition.RelativeUnit.Symbol)
         If MatchingConversion Is Nothing Then
             Return StartingValue / Definition.ConversionFactor
         Else
@@ -268,13 +268,15 @@ End Class
         If RelativeUnit Is Nothing Or TargetUnit Is Nothing Then Exit Function
         Dim RecursionCursor As Unit = RelativeUnit
         Dim Depth As Long
-        While (RecursionCursor Is Nothing Or RecursionCursor Is RecursionCursor.Definition.RelativeUnit) = False
+        While (RecursionCursor Is Nothing OrElse RecursionCursor Is RecursionCursor.Definition.RelativeUnit) = False
             Depth += 1
             If RecursionCursor Is TargetUnit Then
                 Return Depth
             End If
             RecursionCursor = RecursionCursor.Definition.RelativeUnit
         End While
+        ' A self-referencing root ends the loop before its own check.
+        If RecursionCursor Is TargetUnit Then Return Depth + 1
         Return -1
     End Function
 End Class

@@ -18,10 +18,10 @@ Module CustomConversions
     ''' </summary>
     Public Function InitializeCustomConversions() As Boolean
 
-        AdvancedConversions.Add(New CustomConversion("C", "F", AddressOf CelsiusToFahrenheit))
-        AdvancedConversions.Add(New CustomConversion("F", "C", AddressOf FahrenheitToCelsius))
-        AdvancedConversions.Add(New CustomConversion("C", "K", AddressOf CelsiusToKelvin))
-        AdvancedConversions.Add(New CustomConversion("K", "C", AddressOf KelvinToCelsius))
+        AdvancedConversions.Add(New CustomConversion("F", "C", AddressOf CelsiusToFahrenheit))
+        AdvancedConversions.Add(New CustomConversion("C", "F", AddressOf FahrenheitToCelsius))
+        AdvancedConversions.Add(New CustomConversion("K", "C", AddressOf CelsiusToKelvin))
+        AdvancedConversions.Add(New CustomConversion("C", "K", AddressOf KelvinToCelsius))
 
     End Function
 

@@ -29,6 +29,21 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub CustomConversionIsFoundByItsTargetThenSourceSymbol()
+        Assert.Equal(100.0, CustomConversions.MatchingConversion("C", "F").ConversionFunction(212), 9)
+    End Sub
+
+    <Fact>
+    Public Sub DepthToCountsTheLinksUpToTheTarget()
+        Assert.Equal(-1L, FindUnit("km").Definition.DepthTo(FindUnit("C"))) ' the chain ends in Nothing
+        Dim Root As New Unit With {.Name = "root", .Symbol = "r"}
+        Root.Definition.RelativeUnit = Root
+        Dim Child As New Unit With {.Name = "child", .Symbol = "c"}
+        Child.Definition.RelativeUnit = Root
+        Assert.Equal(1L, Child.Definition.DepthTo(Root))
+    End Sub
+
+    <Fact>
     Public Sub SavedUnitsAndCategoriesMapToTheLoadedOnes()
         Dim Main As New Converter
         Dim Length As UnitCategory = ConversionDataEtc.ConversionData.Categories(0)
