@@ -54,7 +54,7 @@ Public Class Editor
             Next
         Else
             UnitGroup.Visible = False
-
+            SelectedCategory = Nothing
 
         End If
 
