@@ -170,6 +170,7 @@ Public Class Editor
     End Sub
 
     Private Sub AddUnit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddUnit.Click
+        If Not IsNumeric(ConversionFactor.Text) Then Exit Sub
         ' The base unit comes from TempLinkedUnit, set only by Link Conversion and cleared by
         ' ResetUnitEntry, not from the LinkedUnit text box.
         SelectedCategory.AddUnit(UnitName.Text, UnitSymbol.Text, TempLinkedUnit, ConversionFactor.Text)
@@ -203,6 +204,7 @@ Public Class Editor
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         If SelectedUnit Is Nothing Then Exit Sub
+        If Not IsNumeric(ConversionFactor.Text) Then Exit Sub
 
         SelectedUnit.Name = UnitName.Text
         SelectedUnit.Symbol = UnitSymbol.Text
@@ -232,6 +234,7 @@ Public Class Editor
 
     End Sub
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        If SelectedUnit Is Nothing Then Exit Sub
         ' The dialog is filled from the selected unit before it is shown. Cancel is read only
         ' after it closes.
         Call DerivativeUnitSet.BuildDerivativeUnits(SelectedUnit)

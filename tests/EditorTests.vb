@@ -52,8 +52,11 @@ Public Class EditorTests
         Edit.Button2.PerformClick()
         Edit.UnitName.Text = "foot"
         Edit.UnitSymbol.Text = "ft"
+        Edit.ConversionFactor.Text = ""
+        Edit.AddUnit.PerformClick() ' no factor: nothing is added
         Edit.ConversionFactor.Text = "0.3048"
         Edit.AddUnit.PerformClick()
+        Assert.Equal(5, Edit.UnitList.Items.Count)
 
         Dim Main As Converter = Forms.Converter
         Pick(Main.UnitLeft, "foot")
@@ -75,6 +78,10 @@ Public Class EditorTests
         Assert.Equal("1000", Edit.ConversionFactor.Text)
 
         Edit.UnitSymbol.Text = "KM"
+        Edit.ConversionFactor.Text = "x"
+        Edit.Button4.PerformClick() ' not a number: nothing is updated
+        Assert.Equal("km", FindUnit("km").Symbol)
+        Edit.ConversionFactor.Text = "1000"
         Edit.Button4.PerformClick() ' Update keeps the unit's link
         Assert.Equal(2000.0, FindUnit("KM").Convert(FindUnit("m"), 2), 9)
         SelectItem(Edit.UnitList, "millimetre")
@@ -97,6 +104,7 @@ Public Class EditorTests
     Public Sub DerivativesListTwentyPrefixesAndAcceptAddsTheRemaining()
         Dim Edit As Editor = StartEditor()
         SelectItem(Edit.CategoryList, "Length")
+        Edit.Button6.PerformClick() ' no unit selected: nothing to derive from
         SelectItem(Edit.UnitList, "metre")
         Dim Derive As DerivativeUnitSet = Forms.DerivativeUnitSet
         Dim Offered As Integer
