@@ -171,8 +171,8 @@ Public Class Editor
 
     Private Sub AddUnit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddUnit.Click
         If Not IsNumeric(ConversionFactor.Text) Then Exit Sub
-        ' The base unit comes from TempLinkedUnit, set only by Link Conversion and cleared by
-        ' ResetUnitEntry, not from the LinkedUnit text box.
+        ' The base unit comes from TempLinkedUnit, set by Link Conversion or to a selected unit's
+        ' own link and cleared by ResetUnitEntry, not from the LinkedUnit text box.
         SelectedCategory.AddUnit(UnitName.Text, UnitSymbol.Text, TempLinkedUnit, ConversionFactor.Text)
         Call Save()
         Call SyncUnitList()
