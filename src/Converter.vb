@@ -171,10 +171,10 @@ Public Class Converter
     Public Function ReturnActualUnit(ByVal SavedRepresentation As Unit) As Unit
         If SavedRepresentation Is Nothing Then Return Nothing
 
-        For Each CurrentY As UnitCategory In ConversionDataEtc.ConversionData.Categories
-            For Each UnitX As Unit In CurrentY.Units
-                If UnitX.Name = SavedRepresentation.Name AndAlso UnitX.Symbol = SavedRepresentation.Symbol Then
-                    Return UnitX
+        For Each LoadedCategory As UnitCategory In ConversionDataEtc.ConversionData.Categories
+            For Each LoadedUnit As Unit In LoadedCategory.Units
+                If LoadedUnit.Name = SavedRepresentation.Name AndAlso LoadedUnit.Symbol = SavedRepresentation.Symbol Then
+                    Return LoadedUnit
                 End If
             Next
         Next
@@ -190,9 +190,9 @@ Public Class Converter
 
         If SavedRepresentation Is Nothing Then Return Nothing
 
-        For Each CurrentY As UnitCategory In ConversionDataEtc.ConversionData.Categories
-            If SavedRepresentation.Name = CurrentY.Name AndAlso SavedRepresentation.Description = CurrentY.Description Then
-                Return CurrentY
+        For Each LoadedCategory As UnitCategory In ConversionDataEtc.ConversionData.Categories
+            If SavedRepresentation.Name = LoadedCategory.Name AndAlso SavedRepresentation.Description = LoadedCategory.Description Then
+                Return LoadedCategory
             End If
         Next
         Return Nothing
@@ -230,23 +230,23 @@ Public Class Converter
     ''' always use "N0". SourceEdit is the text currently in the box.
     ''' </summary>
     Public Function FormatNumberBox(ByVal RawValue As Double, Optional ByVal SwapFlag As Boolean = False, Optional ByVal SourceEdit As String = "") As String
-        Dim PossibleDecimalSep As String = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator.ToString()
+        Dim PossibleDecimalSep As String = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator
         Dim Length As Long
-        Dim StringLen As String
+        Dim FractionText As String
         Dim WholeLength As Long
         Try
             ' When the fraction prints in exponent form such as "1E-05", parsing it as Decimal
             ' gives plain digits, so the length below counts them. Text the parse rejects is kept
             ' as the Double prints it.
-            StringLen = Decimal.Parse(RawValue - Math.Truncate(RawValue), Globalization.NumberStyles.AllowExponent)
+            FractionText = Decimal.Parse(RawValue - Math.Truncate(RawValue), Globalization.NumberStyles.AllowExponent)
         Catch
-            StringLen = RawValue - Math.Truncate(RawValue)
+            FractionText = RawValue - Math.Truncate(RawValue)
         End Try
 
         ' Length is the fraction's text length less one, so 0 means no fraction. Example: 12.25
         ' gives "0.25", Length 3. WholeLength of 12 is 2, and 5 is within 7, so "N3" gives
         ' "12.250", trimmed to "12.25".
-        Length = StringLen.Replace(" ", "").Length - 1
+        Length = FractionText.Replace(" ", "").Length - 1
 
         Const AllowedAtMostDigits As Long = 7
 
@@ -266,7 +266,7 @@ Public Class Converter
                     ' stops "N0" from removing the separator just entered.
                     If SourceEdit.Length > 0 Then
                         If SourceEdit.Contains(PossibleDecimalSep) = True Then
-                            FormattedValue = SourceEdit.ToString
+                            FormattedValue = SourceEdit
                         Else
                             FormattedValue = RawValue.ToString("N0")
                         End If
@@ -324,9 +324,7 @@ Public Class Converter
                 Else
                     ' Example: 1234567.04 rounds to 1234567, whose text has 7 characters, so it
                     ' shows grouped with one decimal. Longer text goes scientific.
-                    Dim TempValue As Double
-                    TempValue = Math.Round(RawValue, 1)
-                    If TempValue.ToString.Length = 7 Then
+                    If Math.Round(RawValue, 1).ToString.Length = 7 Then
                         Return Math.Round(RawValue, 1).ToString("N1")
                     Else
                         Return RawValue.ToString("0.00E+000")
@@ -365,7 +363,7 @@ Public Class Converter
         If ConfigurationDetails.ActiveConfiguration.ShowTips Then
             ShowTipsToolStripMenuItem.Checked = True
         Else
-            ShowTipsToolStripMenuItem.Checked() = False
+            ShowTipsToolStripMenuItem.Checked = False
         End If
         'Save Value
         If ConfigurationDetails.ActiveConfiguration.SaveValue Then
