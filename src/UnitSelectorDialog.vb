@@ -57,7 +57,7 @@ Public Class UnitSelectorDialog
                     ' VisualLimitConversionUnit can convert to get ColorStyle.
                     If VisualLimitConversionUnit IsNot Nothing Then
                         If VisualLimitConversionUnit.ConversionPossible(Unit) Then
-                            AddRowOC(Unit.Name, Unit.Symbol, Category.Name) ' Show unit (pre-selected)
+                            AddHighlightedRow(Unit.Name, Unit.Symbol, Category.Name) ' Show unit (pre-selected)
                         Else
                             AddRow(Unit.Name, Unit.Symbol, Category.Name) ' Show unit
                         End If
@@ -89,7 +89,7 @@ Public Class UnitSelectorDialog
                     If UnitMatch(SearchString, Unit) Then ' If the unit matches
                         If VisualLimitConversionUnit IsNot Nothing Then
                             If VisualLimitConversionUnit.ConversionPossible(Unit) Then
-                                AddRowOC(Unit.Name, Unit.Symbol, Category.Name) ' Show unit (pre-selected)
+                                AddHighlightedRow(Unit.Name, Unit.Symbol, Category.Name) ' Show unit (pre-selected)
                             Else
                                 AddRow(Unit.Name, Unit.Symbol, Category.Name) ' Show unit
                             End If
@@ -135,10 +135,10 @@ Public Class UnitSelectorDialog
         Me.UnitGrid.Rows.Add(DefaultImage, Symbol, Name, Category)
     End Sub
 
-    Public Sub AddRowOC(ByVal Name As String, ByVal Symbol As String, ByVal Category As String, Optional ByRef Image As System.Drawing.Image = Nothing)
+    Public Sub AddHighlightedRow(ByVal Name As String, ByVal Symbol As String, ByVal Category As String, Optional ByRef Image As System.Drawing.Image = Nothing)
         ' Rows.Add returns the new row's index, which is used to restyle only that row.
-        Dim StyleIndex As Integer = Me.UnitGrid.Rows.Add(DefaultImage, Symbol, Name, Category)
-        Me.UnitGrid.Rows(StyleIndex).DefaultCellStyle = ColorStyle
+        Dim RowIndex As Integer = Me.UnitGrid.Rows.Add(DefaultImage, Symbol, Name, Category)
+        Me.UnitGrid.Rows(RowIndex).DefaultCellStyle = ColorStyle
     End Sub
 
     Private Sub SearchBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SearchBox.KeyDown
