@@ -218,13 +218,13 @@ End Class
                 Dim TargetDefinition As UnitDefinition = Chain.Pop
                 Dim FinalValue As Double = StartingValue
                 While TargetDefinition Is Nothing = False
-                    Dim SkippingLevelsOfConversion As Boolean
+                    Dim LastDefinition As Boolean
                     ' Stops after the last definition; Pop on an empty Stack throws.
                     If Chain.Count = 0 Then
-                        SkippingLevelsOfConversion = True
+                        LastDefinition = True
                     End If
                     FinalValue = ProcessConversionFrom(FinalValue, TargetDefinition)
-                    If SkippingLevelsOfConversion = True Then Exit While
+                    If LastDefinition = True Then Exit While
                     TargetDefinition = Chain.Pop
                 End While
                 Return FinalValue
