@@ -219,7 +219,11 @@ Public Class Converter
         SuspendConversion = True
         ActualValueLeft = TargetValue
 
+        ' Writing Text moves the caret to the start, so it is put back at the same distance from
+        ' the end, where typing goes on after a grouping separator is added.
+        Dim CaretFromEnd As Integer = ValueLeft.TextLength - ValueLeft.SelectionStart
         ValueLeft.Text = FormatNumberBox(TargetValue, SwapFlag, ValueLeft.Text)
+        ValueLeft.SelectionStart = Math.Max(0, ValueLeft.TextLength - CaretFromEnd)
         SuspendConversion = False
         Return True
 

@@ -83,6 +83,12 @@ Public Class ConverterTests
 
         Main.ValueLeft.Text = "2"
         Assert.Equal("200,000", Main.ValueRight.Text)
+        Main.ValueLeft.Text = ""
+        For Each Key As Char In "1234.5" ' key by key, as typed; the box regroups after the fourth digit
+            Main.ValueLeft.SelectedText = Key
+        Next
+        Assert.Equal("1,234.5", Main.ValueLeft.Text)
+        Assert.Equal(123450000, Main.ActualValueRight)
         Main.ValueLeft.Text = "2x"
         Assert.Equal(Color.Red, Main.ValueLeft.BackColor)
         Assert.False(Main.ValueRight.Visible)
